@@ -56,7 +56,7 @@ Public Class pmData
     ''' </summary>
     Public Const VALUE_ZERO As String = "0"
     Public Const VALUE_ONE As String = "1"
-    Public Const VALUE_TEN As String = "100"
+    Public Const VALUE_TEN As String = "10"
     Public Const VALUE_ONE_HUNDRED As String = "100"
     Public Const VALUE_ONE_THOUSAND As String = "1000"
     Public Const VALUE_TEN_THOUSAND As String = "10000"
@@ -1794,7 +1794,7 @@ Public Class pmData
             ' Generated resource properties look up the current UI culture on each call, so the
             ' resource labels follow the UI language while the English literals match in any
             ' culture. Any other text, including an unrecognised label, counts as not an exit.
-            Case "Long Exit", "Short Exit", pmResources.Properties.Resources.DISPLAY_TRADE_TYPE_LONG_EXIT, pmResources.Properties.Resources.DISPLAY_TRADE_TYPE_SHORT_ENTRY
+            Case "Long Exit", "Short Exit", pmResources.Properties.Resources.DISPLAY_TRADE_TYPE_LONG_EXIT, pmResources.Properties.Resources.DISPLAY_TRADE_TYPE_SHORT_EXIT
                 Return (True)
             Case Else
                 Return (False)
