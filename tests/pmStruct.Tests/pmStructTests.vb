@@ -1,7 +1,7 @@
 ''' <summary>
-''' One test for each job of pmStruct, called as a caller of the library would call it.
+''' Tests of pmData and pmOrderFillType, called as a caller of the library would call them.
 ''' </summary>
-Public Class JobTests
+Public Class pmStructTests
 
     <Fact>
     Public Sub MMTypeName_NamesEachTypeAndReadsNoneOutsideTheEnum()
