@@ -1522,8 +1522,6 @@ Public Class pmData
             vol = v
             openInterest = oi
 
-            Exit Sub
-
         End Sub
     End Structure
 
